@@ -101,7 +101,7 @@ Public Class frmMain
             End Select
 
             'PDFのinfo情報のセットを行う
-            Dim d As System.Collections.Generic.Dictionary(Of String, String) = r.Info
+            Dim d As System.util.INullValueDictionary(Of String, String) = r.Info
 
             '-指定は「変更なし」
             If Title <> "-" Then d("Title") = Title
