@@ -129,8 +129,8 @@ Public Class frmMain
     Private Sub LogAdd(ByVal Message As String)
 
         ' Newest entries go on top, and the caret moves to the start so the latest line stays
-        ' visible. hh gives a 12-hour clock with no AM/PM.
-        txtLog.Text = Format(Now, "[yyyy/MM/dd hh:mm:ss] ") & Message & vbNewLine & txtLog.Text
+        ' visible.
+        txtLog.Text = Format(Now, "[yyyy/MM/dd HH:mm:ss] ") & Message & vbNewLine & txtLog.Text
         txtLog.Select(0, 0)
         ' The batch runs on the UI thread. This call lets the log repaint, and it also lets menu
         ' clicks run during a conversion.
