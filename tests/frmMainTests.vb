@@ -42,13 +42,15 @@ Public Class frmMainTests
     <Fact>
     Public Sub OpensWithItsIconAndCloseEndsIt()
         Dim frm As New frmMain()
+        Dim iconWidth As Integer
         WhenShown("PDF Batch Tool", Sub(main)
-                                        Assert.Equal(16, main.Icon.Width)
+                                        iconWidth = main.Icon.Width
                                         frm.mnuClose.PerformClick()
                                     End Sub)
         ' Run returns once the form has closed, as the program's own start does.
         Application.Run(frm)
 
+        Assert.Equal(16, iconWidth)
         Assert.True(frm.IsDisposed)
     End Sub
 
