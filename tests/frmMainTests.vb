@@ -108,7 +108,7 @@ Public Class frmMainTests
         Dim shown As String = Nothing
         WhenShown("バージョン情報", Sub(about)
                                    shown = DirectCast(about, frmPelvizaAbout).lblVersion.Text
-                                   DirectCast(about, frmPelvizaAbout).btnOK.PerformClick()
+                                   CType(about.AcceptButton, Button).PerformClick()
                                End Sub)
         frm.mnuAbout.PerformClick()
         frm.Close()
