@@ -45,10 +45,14 @@ Public Class frmMain
             '全ての行を読み込み、PDFに反映する
             While Not tfp.EndOfData
                 ' Each row needs at least eight fields: input, output, title, subject, author,
-                ' keywords, direction, layout. Extra fields are ignored. A shorter row throws
-                ' here, outside PDF_Edit's handler, and no later rows are processed.
-                Dim strFields() As String = tfp.ReadFields()
-                PDF_Edit(strFields(0), strFields(1), strFields(2), strFields(3), strFields(4), strFields(5), strFields(6), strFields(7))
+                ' keywords, direction, layout. Extra fields are ignored. A shorter or malformed
+                ' row is logged, as a failed file is, and the batch goes on with the next row.
+                Try
+                    Dim strFields() As String = tfp.ReadFields()
+                    PDF_Edit(strFields(0), strFields(1), strFields(2), strFields(3), strFields(4), strFields(5), strFields(6), strFields(7))
+                Catch ex As Exception
+                    LogAdd("!!!!例外発生:" & ex.Message.ToString)
+                End Try
             End While
 
             'クローズ

@@ -64,6 +64,7 @@ Public Class frmMainTests
         File.WriteAllText(csv,
             src & "," & dir & "/out1.pdf,新しい題,-,作成者, ""キー,ワード"" ,right,DOUBLE_COVER" & vbCrLf &
             dir & "/missing.pdf," & dir & "/out2.pdf,-,-,-,-,-,-" & vbCrLf &
+            src & "," & dir & "/out4.pdf,短い行" & vbCrLf &
             src & "," & dir & "/out3.pdf,-,-,-,-,LEFT,SINGLE_SCROLL" & vbCrLf,
             Encoding.GetEncoding(932))
 
