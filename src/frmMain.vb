@@ -69,13 +69,15 @@ Public Class frmMain
     ''' </summary>
     Private Sub PDF_Edit(ByVal ReadFile As String, ByVal WriteFile As String, ByVal Title As String, ByVal Subject As String, _
                          ByVal Author As String, ByVal Keywords As String, ByVal Direction As String, ByVal PageLayout As String)
+        Dim r As PdfReader = Nothing
+        Dim fs As FileStream = Nothing
         Try
             LogAdd("読込開始→" & ReadFile)
-            Dim r As PdfReader = New PdfReader(ReadFile)
+            r = New PdfReader(ReadFile)
             LogAdd("読込完了→" & ReadFile)
 
             'fsにより、ファイルを書き込み用に開く
-            Dim fs As New FileStream(WriteFile, FileMode.Create, FileAccess.Write)
+            fs = New FileStream(WriteFile, FileMode.Create, FileAccess.Write)
             'r(元ファイル), fs(書き出すストリーム)としてStamperオブジェクト生成
             Dim p As PdfStamper = New PdfStamper(r, fs)
 
@@ -127,6 +129,10 @@ Public Class frmMain
             LogAdd("書込完了→" & WriteFile)
         Catch ex As Exception
             LogAdd("!!!!例外発生:" & ex.Message.ToString)
+        Finally
+            ' A failed file still releases its output stream and its reader.
+            If fs IsNot Nothing Then fs.Close()
+            If r IsNot Nothing Then r.Close()
         End Try
 
     End Sub
