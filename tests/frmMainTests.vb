@@ -72,9 +72,9 @@ Public Class frmMainTests
         frm.Show()
         WhenShown("開くファイルを選択してください", Sub(dlg)
                                                    dlg.ActiveControl.Text = csv
-                                                   CType(dlg.AcceptButton, Button).PerformClick()
+                                                   dlg.AcceptButton.PerformClick()
                                                End Sub)
-        WhenShown("完了", Sub(msg) CType(msg.AcceptButton, Button).PerformClick())
+        WhenShown("完了", Sub(msg) msg.AcceptButton.PerformClick())
         Dim before As Date = Now
         frm.mnuConvert.PerformClick()
         frm.Close()
@@ -109,7 +109,7 @@ Public Class frmMainTests
         Dim shown As String = Nothing
         WhenShown("バージョン情報", Sub(about)
                                    shown = DirectCast(about, frmPelvizaAbout).lblVersion.Text
-                                   CType(about.AcceptButton, Button).PerformClick()
+                                   about.AcceptButton.PerformClick()
                                End Sub)
         frm.mnuAbout.PerformClick()
         frm.Close()
